@@ -13,7 +13,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.مثال_على_التصاريح.per_admin
+            Me.MainForm = Global.مثال_على_التصاريح.login
         End Sub
     End Class
 End Namespace
