@@ -2,7 +2,7 @@
 Module Helpers
 
     ''' <summary>
-    ''' Run as "tests.exe quit" by the quit test: the program starts as it does by itself, signs in as
+    ''' Run as tests.exe by the quit test: the program starts as it does by itself, signs in as
     ''' admin on its sign-in form, and closes main_form once it is shown after that sign-in.
     ''' </summary>
     Sub Main(args As String())

@@ -77,7 +77,7 @@ Public Class JobTests
     End Sub
 
     <Test> Public Sub ClosingMainFormEndsTheProgram()
-        Dim program = Process.Start(New ProcessStartInfo("mono", """" & GetType(JobTests).Assembly.Location & """ quit") With {.UseShellExecute = False})
+        Dim program = Process.Start(New ProcessStartInfo("mono", """" & GetType(JobTests).Assembly.Location & """") With {.UseShellExecute = False})
         Dim ended = program.WaitForExit(30000)
         If Not ended Then program.Kill()
         Assert.IsTrue(ended)
