@@ -44,7 +44,7 @@ Public Class main_form
     End Sub
 
     Private Sub btn_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_add.Click
-        Dim sql As String = "select * from fusers where fuser=@fuser and can_add=true"
+        Dim sql As String = "select * from fusers where fuser=@fuser and can_add=1"
         Dim ds As New DataSet
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@fuser", If(fusername, ""))
@@ -58,7 +58,7 @@ Public Class main_form
     End Sub
 
     Private Sub btn_edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_edit.Click
-        Dim sql As String = "select * from fusers where fuser=@fuser and can_edit=true"
+        Dim sql As String = "select * from fusers where fuser=@fuser and can_edit=1"
         Dim ds As New DataSet
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@fuser", If(fusername, ""))
@@ -76,7 +76,7 @@ Public Class main_form
     End Sub
 
     Private Sub btn_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_del.Click
-        Dim sql As String = "select * from fusers where fuser=@fuser and can_del=true"
+        Dim sql As String = "select * from fusers where fuser=@fuser and can_del=1"
         Dim ds As New DataSet
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@fuser", If(fusername, ""))
@@ -89,7 +89,7 @@ Public Class main_form
     End Sub
 
     Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
-        Dim sql As String = "select * from fusers where fuser=@fuser and can_close=true"
+        Dim sql As String = "select * from fusers where fuser=@fuser and can_close=1"
         Dim ds As New DataSet
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@fuser", If(fusername, ""))
@@ -102,7 +102,7 @@ Public Class main_form
     End Sub
 
     Private Sub btn_move_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_move.Click
-        Dim sql As String = "select * from fusers where fuser=@fuser and can_move=true"
+        Dim sql As String = "select * from fusers where fuser=@fuser and can_move=1"
         Dim ds As New DataSet
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
         da.SelectCommand.Parameters.AddWithValue("@fuser", If(fusername, ""))

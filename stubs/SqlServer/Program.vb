@@ -161,6 +161,9 @@ Module Program
                         position += 1
                     End While
                 End If
+                ' T-SQL has no true or false, so SQL Server reads either as a column name; SQLite would not.
+                Dim literal = Regex.Match(cmd.CommandText, "\b(true|false)\b", RegexOptions.IgnoreCase)
+                If literal.Success Then Throw New Exception("Invalid column name '" & literal.Value & "'.")
                 Return Execute(cmd)
             End Using
         Catch ex As Exception
