@@ -18,11 +18,11 @@ Public Class per_admin
             ' Unbind before filling so the list never points at a half-filled table.
             gb1.DataSource = Nothing
             da.Fill(ds, "fusers")
-            gb1.DataSource = ds.Tables("fusers")
             gb1.DisplayMember = "fuser"
             ' The user name is both the text shown and the value. Every later query finds the row
-            ' by fuser.
+            ' by fuser. It is set before DataSource, whose binding selects the first user.
             gb1.ValueMember = "fuser"
+            gb1.DataSource = ds.Tables("fusers")
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try

@@ -28,6 +28,7 @@ Public Class JobTests
     <Test> Public Sub PerAdminListsUsersTicksAUsersRightsAndSavesThem()
         Dim admin = OpenPerAdmin()
         Assert.AreEqual(4, admin.gb1.Items.Count)
+        Assert.AreEqual(Rights(admin.gb1.SelectedValue), Boxes(admin))
         For Each user In {"sara", "omar"}
             admin.gb1.SelectedValue = user
             Assert.AreEqual(Rights(user), Boxes(admin))
