@@ -15,10 +15,11 @@ Public Class add_subject
             End If
             con.Open()
             insertcm.ExecuteNonQuery()
-            con.Close()
             MsgBox("تم الحفظ")
         Catch ex As Exception
             MsgBox(Err.Description)
+        Finally
+            con.Close()
         End Try
     End Sub
 End Class

@@ -15,13 +15,14 @@ Public Class edit_subject
             End If
             con.Open()
             updatecm.ExecuteNonQuery()
-            con.Close()
             ' main_form loads forums once, so it is given the saved text as btn_edit gave it here.
             main_form.txt_title.Text = title.Text
             main_form.txt_body.Text = txtbody.Text
             MsgBox("تم الحفظ")
         Catch ex As Exception
             MsgBox(Err.Description)
+        Finally
+            con.Close()
         End Try
     End Sub
 End Class

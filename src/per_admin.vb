@@ -108,10 +108,11 @@ Public Class per_admin
             con.Open()
             updatecm.ExecuteNonQuery()
             da.Update(ds, "fusers")
-            con.Close()
             MsgBox("تم الحفظ")
         Catch ex As Exception
             MsgBox(Err.Description)
+        Finally
+            con.Close()
         End Try
     End Sub
 End Class
