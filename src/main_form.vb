@@ -1,6 +1,6 @@
 Public Class main_form
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_admin.Click
+    Private Sub btn_admin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_admin.Click
         ' Admin access needs a row for this user with tid=1; no can_ flag is checked here.
         Dim sql As String = "select * from fusers where fuser=@fuser and tid=1"
         Dim da As New SqlClient.SqlDataAdapter(sql, con)
