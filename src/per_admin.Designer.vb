@@ -23,7 +23,7 @@ Partial Class per_admin
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label
-        Me.gb1 = New System.Windows.Forms.ComboBox
+        Me.cmb_users = New System.Windows.Forms.ComboBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.chk_move = New System.Windows.Forms.CheckBox
@@ -48,14 +48,14 @@ Partial Class per_admin
         Me.Label1.TabIndex = 7
         Me.Label1.Text = "ادارة الصلاحيات"
         '
-        'gb1
+        'cmb_users
         '
-        Me.gb1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.gb1.FormattingEnabled = True
-        Me.gb1.Location = New System.Drawing.Point(4, 59)
-        Me.gb1.Name = "gb1"
-        Me.gb1.Size = New System.Drawing.Size(292, 21)
-        Me.gb1.TabIndex = 8
+        Me.cmb_users.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_users.FormattingEnabled = True
+        Me.cmb_users.Location = New System.Drawing.Point(4, 59)
+        Me.cmb_users.Name = "cmb_users"
+        Me.cmb_users.Size = New System.Drawing.Size(292, 21)
+        Me.cmb_users.TabIndex = 8
         '
         'Label2
         '
@@ -158,7 +158,7 @@ Partial Class per_admin
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.gb1)
+        Me.Controls.Add(Me.cmb_users)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
@@ -174,7 +174,7 @@ Partial Class per_admin
 
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents gb1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_users As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents chk_edit As System.Windows.Forms.CheckBox

@@ -16,27 +16,27 @@ Public Class per_admin
             da = New SqlDataAdapter(sqlstmt, con)
             ds.Clear()
             ' Unbind before filling so the list never points at a half-filled table.
-            gb1.DataSource = Nothing
+            cmb_users.DataSource = Nothing
             da.Fill(ds, "fusers")
-            gb1.DisplayMember = "fuser"
+            cmb_users.DisplayMember = "fuser"
             ' The user name is both the text shown and the value. Every later query finds the row
             ' by fuser. It is set before DataSource, whose binding selects the first user.
-            gb1.ValueMember = "fuser"
-            gb1.DataSource = ds.Tables("fusers")
+            cmb_users.ValueMember = "fuser"
+            cmb_users.DataSource = ds.Tables("fusers")
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try
 
-        gb1.Text = ""
+        cmb_users.Text = ""
     End Sub
 
     ''' <summary>
     ''' This event can also fire while Load binds the list. Any error that raises here goes to the
     ''' Catch message box.
     ''' </summary>
-    Private Sub gb1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gb1.SelectedIndexChanged
+    Private Sub cmb_users_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_users.SelectedIndexChanged
         Try
-            Dim userff As String = gb1.SelectedValue.ToString()
+            Dim userff As String = cmb_users.SelectedValue.ToString()
             Dim da As SqlDataAdapter
 
             Dim sqlstmt As String = "select can_add,can_edit,can_del,can_close,can_move,can_useapp from fusers where fuser=@fuser"
@@ -73,7 +73,7 @@ Public Class per_admin
             Dim userss As String = "select * from fusers where fuser=@fuser and tid=1"
             Dim ds00 As New DataSet
             Dim da00 As New SqlDataAdapter(userss, con)
-            da00.SelectCommand.Parameters.AddWithValue("@fuser", gb1.SelectedValue.ToString())
+            da00.SelectCommand.Parameters.AddWithValue("@fuser", cmb_users.SelectedValue.ToString())
             da00.Fill(ds00, "fusers")
             ' Any matching row ends the save before the update runs.
             If Me.BindingContext(ds00, "fusers").Count > 0 Then
@@ -100,7 +100,7 @@ Public Class per_admin
             updatecm.Parameters.AddWithValue("@can_close", chk_close.Checked)
             updatecm.Parameters.AddWithValue("@can_move", chk_move.Checked)
             updatecm.Parameters.AddWithValue("@can_useapp", chk_useapp.Checked)
-            updatecm.Parameters.AddWithValue("@fuser", gb1.SelectedValue.ToString())
+            updatecm.Parameters.AddWithValue("@fuser", cmb_users.SelectedValue.ToString())
             ' Close first, since Open fails on an open connection.
             If con.State = ConnectionState.Open Then
                 con.Close()

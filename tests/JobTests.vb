@@ -27,10 +27,10 @@ Public Class JobTests
 
     <Test> Public Sub PerAdminListsUsersTicksAUsersRightsAndSavesThem()
         Dim admin = OpenPerAdmin()
-        Assert.AreEqual(4, admin.gb1.Items.Count)
-        Assert.AreEqual(Rights(admin.gb1.SelectedValue), Boxes(admin))
+        Assert.AreEqual(4, admin.cmb_users.Items.Count)
+        Assert.AreEqual(Rights(admin.cmb_users.SelectedValue), Boxes(admin))
         For Each user In {"sara", "omar"}
-            admin.gb1.SelectedValue = user
+            admin.cmb_users.SelectedValue = user
             Assert.AreEqual(Rights(user), Boxes(admin))
         Next
         admin.chk_add.Checked = False

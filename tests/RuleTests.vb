@@ -22,7 +22,7 @@ Public Class RuleTests
 
     <Test> Public Sub PerAdminRefusesToSaveTheProtectedUser()
         Dim admin = OpenPerAdmin()
-        admin.gb1.SelectedValue = "admin"
+        admin.cmb_users.SelectedValue = "admin"
         admin.chk_add.Checked = False
         Assert.AreEqual("هذا العضو محمي من التعديل", Answer(AddressOf admin.Button1.PerformClick))
         Assert.AreEqual(True, Rights("admin")(0))
