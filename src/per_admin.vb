@@ -36,14 +36,14 @@ Public Class per_admin
     ''' </summary>
     Private Sub cmb_users_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmb_users.SelectedIndexChanged
         Try
-            Dim userff As String = cmb_users.SelectedValue.ToString()
+            Dim selecteduser As String = cmb_users.SelectedValue.ToString()
             Dim da As SqlDataAdapter
 
             Dim sqlstmt As String = "select can_add,can_edit,can_del,can_close,can_move,can_useapp from fusers where fuser=@fuser"
 
             Dim ds As New DataSet
             da = New SqlDataAdapter(sqlstmt, con)
-            da.SelectCommand.Parameters.AddWithValue("@fuser", userff)
+            da.SelectCommand.Parameters.AddWithValue("@fuser", selecteduser)
             da.Fill(ds, "fusers")
             ' Adding each binding copies the fetched row into Checked. Clearing the bindings
             ' straight after keeps those values but frees the property. A second binding to
@@ -70,13 +70,13 @@ Public Class per_admin
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             ' A row with tid=1 marks a protected user.
-            Dim userss As String = "select * from fusers where fuser=@fuser and tid=1"
-            Dim ds00 As New DataSet
-            Dim da00 As New SqlDataAdapter(userss, con)
-            da00.SelectCommand.Parameters.AddWithValue("@fuser", cmb_users.SelectedValue.ToString())
-            da00.Fill(ds00, "fusers")
+            Dim protectedsql As String = "select * from fusers where fuser=@fuser and tid=1"
+            Dim dsprotected As New DataSet
+            Dim daprotected As New SqlDataAdapter(protectedsql, con)
+            daprotected.SelectCommand.Parameters.AddWithValue("@fuser", cmb_users.SelectedValue.ToString())
+            daprotected.Fill(dsprotected, "fusers")
             ' Any matching row ends the save before the update runs.
-            If Me.BindingContext(ds00, "fusers").Count > 0 Then
+            If Me.BindingContext(dsprotected, "fusers").Count > 0 Then
                 MsgBox("هذا العضو محمي من التعديل", MsgBoxStyle.Exclamation, "")
                 Exit Sub
             End If
